@@ -91,6 +91,7 @@ Public Class Form1
     Dim parm0 As Boolean
     Dim parm1 As Boolean
     Dim parm2 As Boolean
+    Dim parm3 As Boolean
     Dim pos As Boolean
     Dim neg As Boolean
     Dim pos2 As Boolean
@@ -406,7 +407,7 @@ Public Class Form1
         yr = 0
         Try
             mnth = Month(DateString)
-            day31 = Day(DateString)
+            day31 = DateAndTime.Day(DateString)
             ' Weekday with Sunday first gives 1 for Sunday to 7 for Saturday. This shifts it to
             ' Monday 1 through Sunday 7 to index dow; e.g. Sunday 1 becomes 7 and Wednesday 4
             ' becomes 3.
@@ -1503,9 +1504,13 @@ Public Class Form1
         parm0 = CType(SrchParmBox.GetItemCheckState(0), Boolean) ' starts with
         parm1 = CType(SrchParmBox.GetItemCheckState(1), Boolean) ' ends with
         parm2 = CType(SrchParmBox.GetItemCheckState(2), Boolean) ' match case
+        parm3 = CType(SrchParmBox.GetItemCheckState(3), Boolean) ' omit punc
         ' Without case matching, both the query here and each entry in search are lowercased.
         If Not parm2 Then
             srchstr = srchstr.ToLower()
+        End If
+        If parm3 Then
+            srchstr = CType(cleanpunc(srchstr), String)
         End If
 
         ' determine searchtype (whole category=0, section=1, etc)
@@ -1560,7 +1565,8 @@ Public Class Form1
         Loop
     End Sub
     ''' <summary>
-    ''' Scans sections up to Cmax(catnum); when continuing, it starts at the matched section Smat.
+    ''' Scans sections up to Cmax(catnum); when continuing, it starts at the matched section Smat,
+    ''' after the matched group, and the sections after it start at their first group.
     ''' </summary>
     Private Sub srchcat()
         CSmax = CType(Cmax(catnum), Short)
@@ -1578,6 +1584,7 @@ Public Class Form1
                 srchcon = True
                 Exit Sub
             End If
+            srchcon = False
         Next
     End Sub
     ''' <summary>
@@ -1716,13 +1723,15 @@ Public Class Form1
         SrchMsg.Text = "Done Searching " & srchtxt
     End Sub
     ''' <summary>
-    ''' Scans the word groups of catnum/secnum for srchstr as a substring and stops at the "##"
+    ''' Scans the word groups of catnum/secnum for srchstr as a substring, or at the start or end
+    ''' of a word as parm0 and parm1 ask, after cleanpunc when parm3 is set, and stops at the "##"
     ''' terminator, a blank entry or Gmax. On a match it records matchstr, WGmat and Smat and sets
     ''' match and cc.
     ''' </summary>
     Private Sub search(ByVal gg As Object)
         Dim u As Short
         Dim w As String
+        Dim w2, s2 As String
         cc = False
         match = False
         If Not REL Then
@@ -1766,7 +1775,22 @@ Public Class Form1
                 If Not parm2 Then ' ignore cases
                     w = w.ToLower()
                 End If
-                If w.IndexOf(srchstr) >= 0 Then ' srchstr= searched substring
+                If parm3 Then ' omit punc
+                    w = CType(cleanpunc(w), String)
+                End If
+                ' starts with: the text begins a word, at the start or after a space; ends with: it
+                ' ends one, at the end or before a comma or a space; both: a whole word
+                w2 = w
+                s2 = srchstr
+                If parm0 Then
+                    w2 = " " & w2
+                    s2 = " " & s2
+                End If
+                If parm1 Then
+                    w2 = w2.Replace(",", " ") & " "
+                    s2 &= " "
+                End If
+                If w2.IndexOf(s2) >= 0 Then ' srchstr= searched substring
                     ' matchstr holds the entry as compared, lowercased when case is ignored.
                     matchstr = w
                     WGmat = WGnum
