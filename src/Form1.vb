@@ -1791,7 +1791,8 @@ Public Class Form1
                     s2 &= " "
                 End If
                 If w2.IndexOf(s2) >= 0 Then ' srchstr= searched substring
-                    ' matchstr holds the entry as compared, lowercased when case is ignored.
+                    ' matchstr holds the entry as compared: lowercased when case is ignored, and
+                    ' without punctuation under omit punc.
                     matchstr = w
                     WGmat = WGnum
                     Smat = secnum

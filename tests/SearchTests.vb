@@ -29,6 +29,9 @@ Public Class SearchTests
             Assert.Equal("MATCH", h.Search("rein"))
             Assert.Equal("Searching Section= HOMONYMS/Threes & fours...", h.Ctl(Of Label)("SrchMsg").Text)
             Assert.Equal("NO  MATCH", h.Search("boat"))
+            h.Select("CatBox", 10) ' <Search All>
+            Assert.Equal("MATCH", h.Search("boat"))
+            Assert.Equal("Searching ALL categories...(continued)", h.Ctl(Of Label)("SrchMsg").Text)
         End Using
     End Sub
 
