@@ -75,7 +75,7 @@ Public Class Harness
     End Function
 
     Public Sub [Option](index As Integer, checked As Boolean)
-        CType(Form.Controls("SrchParmBox"), CheckedListBox).SetItemChecked(index, checked)
+        Ctl(Of CheckedListBox)("SrchParmBox").SetItemChecked(index, checked)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
