@@ -1417,11 +1417,11 @@ Public Class Form1
         rstBoxCols()
     End Sub
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
+        Dim u As Short = B1num ' the section in force, kept if the demo refuses the new one
         B1num = CType(ListBox1.SelectedIndex, Short)
         If B1num < 0 Then
             Exit Sub
         End If
-        secnum = CType(B1num, Byte)
         ' matcall is True only while srch_chk sets selections, so a user click ends a continued
         ' search.
         If Not matcall Then ' i.e., not called from srch_chk
@@ -1440,9 +1440,11 @@ Public Class Form1
             End Select
             If Not cc Then
                 Demo_sub(2) ' 'Leaving this section' is inhibited
+                B1num = u
                 Exit Sub
             End If
         End If
+        secnum = CType(B1num, Byte)
         If B1num > Cmax(catnum) Then
             dialert("LBox1: B1len= " & CType(B1len, String))
             Exit Sub
@@ -1465,7 +1467,7 @@ Public Class Form1
         If B2num < 0 Then
             Exit Sub
         End If
-        ' xobj and B1num were set by ListBox1's handler, so they address the selected section.
+        ' xobj and B1num were set by ListBox1's handler for the section whose groups are listed.
         xstr = CType(xobj(B1num, B2num), String) ' string in ListType on Level 2
         ' Category 9 and homonym section 13 hold two-item entries with their own split rules.
         If catnum = 9 Then

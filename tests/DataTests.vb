@@ -45,6 +45,8 @@ Public Class DataTests
             Assert.Equal({"DEMO Alert: Demo does not include this word section"}, h.Boxes)
             Assert.Equal(4, h.Items("ListBox2").Length)
             Assert.Equal("Food & kitchen(4)", h.Ctl(Of Label)("Box2Lab").Text)
+            h.Select("ListBox2", 1)
+            Assert.Equal({"pear", "pair", "pare"}, h.Items("ListBox3"))
         End Using
     End Sub
 End Class
