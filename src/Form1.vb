@@ -1757,6 +1757,9 @@ Public Class Form1
                 cond2 = False
                 xobj = Namobj(catnum)
                 Gmax = Gpmax(catnum)
+                If catnum = 3 And secnum = 6 Then ' vowel section 6 is loaded up to S2max, as in loadG
+                    Gmax = S2max
+                End If
             End If
 
             WGnum = CType(gg, Short)

@@ -97,4 +97,22 @@ Public Class SearchTests
             Assert.Equal("MATCH", h.Search("oer"))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' VOWELS section 6 may hold up to S2max groups: here 300 copies of its first group come before
+    ''' the rest, so "soap" stands at index 302.
+    ''' </summary>
+    <Fact>
+    Public Sub SearchReachesGroupsPastTheCategoryLimit()
+        Dim dir As String = Harness.EmptyDir()
+        Dim lines As New List(Of String)(IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WordWorldX.drj")))
+        Dim g As Integer = lines.IndexOf("""@VO06""") + 3
+        lines.InsertRange(g, Enumerable.Repeat(lines(g), 300))
+        IO.File.WriteAllLines(IO.Path.Combine(dir, "WordWorldX.drj"), lines)
+        Using h As New Harness(dir)
+            h.Select("CatBox", 3)
+            h.Select("ListBox1", 6)
+            Assert.Equal("MATCH", h.Search("soap"))
+        End Using
+    End Sub
 End Class
