@@ -406,23 +406,23 @@ Public Class Form1
         day7 = 0
         yr = 0
         Try
-            mnth = Month(DateString)
-            day31 = DateAndTime.Day(DateString)
+            mnth = Month(Today)
+            day31 = DateAndTime.Day(Today)
             ' Weekday with Sunday first gives 1 for Sunday to 7 for Saturday. This shifts it to
             ' Monday 1 through Sunday 7 to index dow; e.g. Sunday 1 becomes 7 and Wednesday 4
             ' becomes 3.
-            day7 = Weekday(DateString, FirstDayOfWeek.Sunday)
+            day7 = Weekday(Today, FirstDayOfWeek.Sunday)
             If day7 < 2 Then
                 day7 = 7
             Else
                 day7 -= 1
             End If
-            yr = Year(DateString)
+            yr = Year(Today)
             ' Mons is zero-based, hence mnth - 1.
             datestr = dow(day7) & "   " & Mons(mnth - 1) & " " & CStr(day31) & ", " & CStr(yr)
             DateLab.Text = datestr
         Catch
-            ' Fallback values keep the date fields in range if parsing fails part way.
+            ' Fallback values keep the date fields in range if reading the date fails part way.
             If mnth = 0 Then
                 mnth = 1
                 If day31 = 0 Then
@@ -810,6 +810,7 @@ Public Class Form1
                 xst = xst.TrimStart(CType(" ", Char))
             ElseIf f = 0 Then
                 str2 = ""
+                xst = xst.Remove(0, d).TrimStart(CType(" ", Char)) ' past the empty word's delimiter
                 dialert("null word in " & _
                      identity()(wn))
             Else ' no deli found
@@ -1595,6 +1596,7 @@ Public Class Form1
     ''' </summary>
     Private Sub srch_chk()
         Dim w As Short
+        Dim v, r As Short
         Dim warday As String = ""
         If match Then
             xstr = "Match"
@@ -1648,7 +1650,9 @@ Public Class Form1
             End If
 
             'gather result from permanent xstr into temporary xar string array
-            If catnum < 9 Then
+            If catnum = 0 And Smat = 13 Then ' split as ListBox2's handler splits it for ListBox3
+                xtract3(matchstr)
+            ElseIf catnum < 9 Then
                 ' The words are split again from matchstr to find which word in ListBox3 holds the
                 ' query.
                 xtract(matchstr, WGmax)
@@ -1694,6 +1698,12 @@ Public Class Form1
             Else
                 cond1 = False
             End If
+            ' ListBox3 wraps each word at 21 characters, up to four rows, so a longer word before the
+            ' match moves its row down; e.g. a 30-character word takes two rows.
+            For v = 0 To w - 1
+                r += CType(Math.Min(3, (xars(v).Length - 1) \ 21), Short)
+            Next
+            w += r
             ' ListBox3 omits a leading "(...)" item, so the word index drops by one; e.g. a match
             ' at xars(2) behind such a tag is row 1.
             If Not cond1 And xstr.StartsWith("(") And w > 0 Then
@@ -1852,6 +1862,9 @@ Public Class Form1
         ' operation (0x00CC0020), a straight copy.
         Dim myGraphics As Graphics = Me.CreateGraphics()
         Dim s As Size = Me.Size
+        If Not IsNothing(memoryImage) Then
+            memoryImage.Dispose() ' the previous capture
+        End If
         memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
         Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
         Dim dc1 As IntPtr = myGraphics.GetHdc
@@ -1862,6 +1875,8 @@ Public Class Form1
         ' Both device contexts must be released before the Graphics objects can be used again.
         myGraphics.ReleaseHdc(dc1)
         memoryGraphics.ReleaseHdc(dc2)
+        myGraphics.Dispose()
+        memoryGraphics.Dispose()
     End Sub
 
     'the winapi function to take a "snapshot" of the form

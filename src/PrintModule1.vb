@@ -25,6 +25,8 @@ Module PrintModule1
         BitBlt(dc2, 0, 0, pobj.ClientRectangle.Width, pobj.ClientRectangle.Height, dc1, 0, 0, 13369376)
         myGraphics.ReleaseHdc(dc1)
         memoryGraphics.ReleaseHdc(dc2)
+        myGraphics.Dispose()
+        memoryGraphics.Dispose()
     End Sub
 
 End Module
