@@ -1906,7 +1906,7 @@ Public Class Form1
 #End Region
 
 #Region "menu item routines"
-    Private Sub MenuItemF3_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemF1.Click
+    Private Sub MenuItemF1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemF1.Click
         If DEMO Then
             Demo_sub(1)
             Exit Sub
@@ -1914,7 +1914,7 @@ Public Class Form1
         Ptyp = 1
         Prints()
     End Sub
-    Private Sub MenuItemF3_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemF2.Click
+    Private Sub MenuItemF2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemF2.Click
         If DEMO Then
             Demo_sub(1)
             Exit Sub
@@ -1945,7 +1945,7 @@ Public Class Form1
             MsgBox("EULA file not found; please read the license on the BranoBex web site.", vbOKOnly, "Help Alert!")
         End If
     End Sub
-    Private Sub MenuItemH3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemH3.Click
+    Private Sub MenuItemH3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemH3.Click
         IntroBox_Init()
     End Sub
     Private Sub MenuItemH4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemH4.Click
