@@ -173,7 +173,7 @@ Public Class Form1
     Dim datestr As String
 
     Dim OpenFileDialog As FileDialog
-    Dim streamxx As System.IO.StreamReader
+    Dim reader As System.IO.StreamReader
     Dim file_root As String = "C:\Users\Elsavex\Documents\Elsavex's files\" & _
         "BranoBex Software\Word World\"
     Dim Loadfile As String = "WordWorld.drj"
@@ -850,7 +850,7 @@ Public Class Form1
     ''' Splits at the first comma and skips the comma and the character after it; used for homonym
     ''' section 13.
     ''' </summary>
-    Private Sub xtract3(ByVal xst As String) ' xtracts 2-word section anagram cat 9
+    Private Sub xtract3(ByVal xst As String) ' xtracts 2-word entries of homonym section 13
         Dim f As Short
         f = CType(xst.IndexOf(","), Short)
         If f < 0 Then
@@ -1597,7 +1597,7 @@ Public Class Form1
     Private Sub srch_chk()
         Dim w As Short
         Dim v, r As Short
-        Dim warday As String = ""
+        Dim word As String = ""
         If match Then
             xstr = "Match"
         Else
@@ -1611,7 +1611,7 @@ Public Class Form1
             Exit Sub
         End If
         If Not cc Then
-            Palert("Error in <srch_chk Ln1330>: cc" & warday)
+            Palert("Error in <srch_chk Ln1330>: cc" & word)
             nomatch() ' no match- 
         End If
 
@@ -1669,15 +1669,15 @@ Public Class Form1
             End If
             'find match combo word in xar, get its index
             For w = 0 To xlen - 1
-                warday = xars(w)
+                word = xars(w)
                 'locate combo word in xar
-                If warday.IndexOf(srchstr) >= 0 Then
-                    matchstr = warday
+                If word.IndexOf(srchstr) >= 0 Then
+                    matchstr = word
                     match = True
                     If REL Then
                         Exit For '###  handles both cases, but adds delay
                     End If
-                    dialert("found=" & warday)
+                    dialert("found=" & word)
                     Exit For
                 End If
             Next

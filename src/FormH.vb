@@ -1,7 +1,7 @@
 Public Class FormH
     Inherits System.Windows.Forms.Form
     Dim xstr As String
-    Dim Streamxx As System.IO.StreamReader
+    Dim reader As System.IO.StreamReader
 
     Public Sub New()
         MyBase.New()
@@ -15,11 +15,11 @@ Public Class FormH
 
         ' The path is relative, so it resolves against the working directory. If the file is
         ' missing, this throws and the window does not load.
-        Streamxx = New System.IO.StreamReader("WW-user_guide.txt")
+        reader = New System.IO.StreamReader("WW-user_guide.txt")
 
-        HelpBox.Text = Streamxx.ReadToEnd()
+        HelpBox.Text = reader.ReadToEnd()
 
-        Streamxx.Close()
+        reader.Close()
 
     End Sub
 

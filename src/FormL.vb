@@ -1,6 +1,6 @@
 Public Class FormL
     Inherits System.Windows.Forms.Form
-    Dim Streamxx As System.IO.StreamReader
+    Dim reader As System.IO.StreamReader
 
     Public Sub New()
         MyBase.New()
@@ -13,11 +13,11 @@ Public Class FormL
     Private Sub FormL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Resolved against the working directory. If the file is missing, the load fails.
-        Streamxx = New System.IO.StreamReader("BranoBex-EULA.txt")
+        reader = New System.IO.StreamReader("BranoBex-EULA.txt")
 
-        LicenseTextBox.Text = Streamxx.ReadToEnd()
+        LicenseTextBox.Text = reader.ReadToEnd()
 
-        Streamxx.Close()
+        reader.Close()
 
     End Sub
 End Class
