@@ -611,7 +611,7 @@ Public Class Form1
             sign = 1
         End If
         ww = _
-        CType(Me.sign * (a + n), Short) / _
+        Me.sign * (a + n) / _
         (a * (n + 1))
     End Sub
     ''' <summary>
@@ -911,7 +911,7 @@ Public Class Form1
                         cm = (Asc(wx) - w) Mod 256 ' for decr
                     End If
 
-                    xst2 &= CType(Chr(cm), Char)
+                    xst2 &= Chr(cm)
                     If cm = 32 Then
                         dialert("space")
                     End If
@@ -1319,7 +1319,7 @@ Public Class Form1
             ' c is the index of the terminator, which equals the number of groups; e.g. three
             ' group lines then "---" give seclen 3. If no terminator appears within max, the loop
             ' leaves c at max + 1.
-            seclen(CType(catnum, Integer), CType(secnum, Integer)) = c
+            seclen(catnum, secnum) = c
             wwgps += c
         Catch ex As Exception
             cc = False
@@ -1450,7 +1450,7 @@ Public Class Form1
             dialert("LBox1: B1len= " & CType(B1len, String))
             Exit Sub
         End If
-        B2len = seclen(CType(catnum, Integer), CType(B1num, Integer))
+        B2len = seclen(catnum, B1num)
         xobj = Namobj(catnum)
         ' Homonym section 4 is held as row 0 of hom2, so B1num becomes 0 for the lookups that
         ' follow, including ListBox2's.
@@ -1572,7 +1572,7 @@ Public Class Form1
     ''' after the matched group, and the sections after it start at their first group.
     ''' </summary>
     Private Sub srchcat()
-        CSmax = CType(Cmax(catnum), Short)
+        CSmax = Cmax(catnum)
         Dim u As Short
         Dim v As Byte
         If srchcon Then
@@ -1631,22 +1631,22 @@ Public Class Form1
             ' Setting SelectedIndex below raises the box handlers, which refill ListBox1 to
             ' ListBox3 from catnum, Smat and WGmat in that order.
             If srchtyp = 0 Then ' if srch_all
-                CatBox.SelectedIndex = CType(catnum, Integer)
+                CatBox.SelectedIndex = catnum
             End If
             If [Smat] > Cmax(catnum) Then
                 Palert("Error in <srch_chk>: Smat too large")
             Else
                 If srchtyp < 2 Then
-                    ListBox1.SelectedIndex = CType(Smat, Integer)
+                    ListBox1.SelectedIndex = Smat
                 End If
                 If Not REL Then
                     dialert("WGmat=" & CType(WGmat, String))
                 End If
-                If [WGmat] > seclen(CType(catnum, Integer), CType(Smat, Integer)) Then
+                If [WGmat] > seclen(catnum, Smat) Then
                     Palert("Error in <srch_chk Ln1342>: WGmat too large")
                     Exit Sub
                 End If
-                ListBox2.SelectedIndex = CType([WGmat], Integer)
+                ListBox2.SelectedIndex = [WGmat]
             End If
 
             'gather result from permanent xstr into temporary xar string array
@@ -1711,7 +1711,7 @@ Public Class Form1
             End If
 
 
-            ListBox3.SelectedIndex = CType(w, Integer) ' set final selector box
+            ListBox3.SelectedIndex = w ' set final selector box
             'end of search and adjustments
             rstBoxCols()
             SrchBox1.BackColor = colorW
