@@ -531,10 +531,8 @@ Public Class Form1
     End Function
     Private Function getcode(ByVal xs As String) As Object
         '### use this if allowing numeric codes
-        Dim code As Short
         ' Parses characters 1 and 2, so xs needs at least three characters.
-        code = CType(csh0(xs.Substring(1, 2)), Short)
-        Return code
+        Return CType(csh0(xs.Substring(1, 2)), Short)
     End Function
     ''' <summary>
     ''' Returns -3 for an empty string and -2 when the text is not a Short.
@@ -709,7 +707,7 @@ Public Class Form1
     ''' </summary>
     Private Function cleanpunc(ByVal xst As String) As Object
         Dim d, c As Byte
-        Dim d1, c1 As Short
+        Dim c1 As Short
         Dim pk() As String = New String() {".", ",", "'", "-"}
         d = 0
         While d < 4
@@ -744,9 +742,7 @@ Public Class Form1
         Return xst
     End Function
     Private Function identity() As Object
-        Dim idstr As String
-        idstr = "cat=" & CStr(catnum) & ", sec=" & CStr(secnum) & ", WG=" & CStr(WGnum)
-        Return idstr
+        Return "cat=" & CStr(catnum) & ", sec=" & CStr(secnum) & ", WG=" & CStr(WGnum)
     End Function
     ''' <summary>
     ''' The delimiter comes from Cdel(catnum): "," for most categories, "vs." for categories 1 and
@@ -764,8 +760,8 @@ Public Class Form1
             Exit Sub
         End If
         cc = False
-        Dim f, x, y, z As Short
-        Dim q, a, c, d, p1, flag, wn As Byte
+        Dim f, x As Short
+        Dim c, d, flag, wn As Byte
         Dim slash As Boolean
         Dim str, str2 As String
         flag = Cdel(catnum)
@@ -835,7 +831,7 @@ Public Class Form1
             xlen = 0
             Exit Sub
         End If
-        Dim f, x, y, z As Short
+        Dim f As Short
         f = CType(xst.IndexOf(" "), Short)
         If f < 0 Then
             cc = False
@@ -1272,10 +1268,7 @@ Public Class Form1
     ''' after the last group, which is where search stops.
     ''' </summary>
     Private Sub loadG()
-        Dim q As Byte
         Dim c As Short
-        Dim p1 As Short
-        Dim xst As String
         cc = True
         ' These two sections use S2max (699) as their limit. Homonym section 4 goes into the
         ' separate 700-slot hom2 row instead of hom.
@@ -1869,9 +1862,7 @@ Public Class Form1
         Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
         Dim dc1 As IntPtr = myGraphics.GetHdc
         Dim dc2 As IntPtr = memoryGraphics.GetHdc
-        x = 0
-        y = 0
-        BitBlt(dc2, x, y, Me.ClientRectangle.Width, Me.ClientRectangle.Height, dc1, 0, 0, 13369376)
+        BitBlt(dc2, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height, dc1, 0, 0, 13369376)
         ' Both device contexts must be released before the Graphics objects can be used again.
         myGraphics.ReleaseHdc(dc1)
         memoryGraphics.ReleaseHdc(dc2)
