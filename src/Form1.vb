@@ -15,7 +15,7 @@ Public Class Form1
 
 #Region " global variables "
     Public Version As String = "Version Beta 0.9.6"
-    Private [DataVer] As String
+    Private DataVer As String
     ''' <summary>
     ''' DEMO limits the sections in ListBox1, blocks printing and stops a search at the match
     ''' result.
@@ -24,13 +24,13 @@ Public Class Form1
     ''' <summary>
     ''' REL suppresses diagnostic boxes and selects the release file name.
     ''' </summary>
-    Private [REL] As Boolean = True
+    Private REL As Boolean = True
     Private FTEST As Boolean = False ' switch for using alt data file
     Private FTX As Boolean = True  ' switch for using encrypted data file
-    Private [ENCRFILE] As Boolean = False ' switch for rewriting WordWorld file as ...X
-    Private [DECRFILE] As Boolean = False ' switch for rewriting ...X file as display file
-    Private [EDN] As Boolean = False ' switch for iniializing colors to B&W edition
-    Private [INIT] As Boolean = True
+    Private ENCRFILE As Boolean = False ' switch for rewriting WordWorld file as ...X
+    Private DECRFILE As Boolean = False ' switch for rewriting ...X file as display file
+    Private EDN As Boolean = False ' switch for iniializing colors to B&W edition
+    Private INIT As Boolean = True
     Private EOOF As Boolean = False
 
     Dim dots As String = "..."
@@ -334,12 +334,12 @@ Public Class Form1
                     Pwarn("using Test file-clear")
                 End If
             End If
-            If [ENCRFILE] Then
+            If ENCRFILE Then
                 Pwarn("Switch ENCRFILE is ON")
             End If
-            If [DECRFILE] Then
+            If DECRFILE Then
                 Pwarn("Switch DECRFILE is ON")
-                If [ENCRFILE] Then
+                If ENCRFILE Then
                     ' Both conversions at once are refused by clearing both switches before the
                     ' file name is chosen.
                     Pwarn("Both EN/DE are ON- cancel both")
@@ -359,7 +359,7 @@ Public Class Form1
         If REL Then
             If FTX Then
                 Loadfile = LoadfileX
-                [Fid] = FidX
+                Fid = FidX
             End If
             Loadfilext = Loadfile
         Else
@@ -374,17 +374,17 @@ Public Class Form1
                     xstr = LoadfileT
                 End If
             Else
-                If [ENCRFILE] Then
+                If ENCRFILE Then
                     xstr = Loadfile
                     Wrtfile = LoadfileX
-                ElseIf [FTX] Or DECRFILE Then
+                ElseIf FTX Or DECRFILE Then
                     xstr = LoadfileX
                     Fid = FidX
                 Else
                     xstr = Loadfile
                 End If
             End If
-            If [DECRFILE] Then
+            If DECRFILE Then
                 Wrtfile = "WW Decr.txt"
             End If
             Loadfilext = file_root & xstr
@@ -864,7 +864,7 @@ Public Class Form1
     ''' the line. Characters below "A" (space, comma, digits, most punctuation) pass through
     ''' unchanged, so field delimiters survive encryption.
     ''' </summary>
-    Private Function encrypt(ByVal xst As String, ByVal [encrx] As Boolean) As Object
+    Private Function encrypt(ByVal xst As String, ByVal encrx As Boolean) As Object
         Dim x As Byte
         Dim w As Byte
         Dim wx As Char
@@ -901,7 +901,7 @@ Public Class Form1
                     ' Because w is at least 1, an encrypted character stays above "A" (while the
                     ' sum is below 256) and is shifted back on decryption. Pass-through characters
                     ' keep the same positions both ways, so the keys line up.
-                    If [encrx] Then
+                    If encrx Then
                         cm = (Asc(wx) + w) Mod 256 ' for encr
                     Else
                         cm = (Asc(wx) - w) Mod 256 ' for decr
@@ -1171,7 +1171,7 @@ Public Class Form1
         Try
             Input(1, xstr)
             If xstr <> filehead Then
-                filerr([Fid] & " NOT Valid DRJ file")
+                filerr(Fid & " NOT Valid DRJ file")
                 Exit Sub
             End If
             Input(1, xstr)
@@ -1179,24 +1179,24 @@ Public Class Form1
                 dialert(xstr)
             End If
             If Not xstr.StartsWith("id=") Then
-                filerr([Fid] & " bad id")
+                filerr(Fid & " bad id")
                 Exit Sub
             End If
             xstr = xstr.Remove(0, 3)
-            If xstr <> [Fid] Then
-                filerr([xstr] & " has invalid id")
+            If xstr <> Fid Then
+                filerr(xstr & " has invalid id")
                 Exit Sub
             End If
             Input(1, xstr)
             If Not xstr.StartsWith("ver=") Then
-                filerr([Fid] & " missing data version")
+                filerr(Fid & " missing data version")
                 Exit Sub
             End If
-            [DataVer] = xstr.Remove(0, 4)
-            DataVerLab.Text = "Data Ver " & [DataVer]
+            DataVer = xstr.Remove(0, 4)
+            DataVerLab.Text = "Data Ver " & DataVer
             Input(1, xstr)
             If Not xstr.StartsWith("==") Then
-                filerr([Fid] & " missing ==")
+                filerr(Fid & " missing ==")
                 Exit Sub
             End If
             Input(1, xstr) ' reading leftover 3 lines- 
@@ -1204,7 +1204,7 @@ Public Class Form1
             Input(1, xstr)
             cc = True
         Catch ex As Exception
-            filerr("error in <load head> of " & [Fid] & " -" & ex.Message)
+            filerr("error in <load head> of " & Fid & " -" & ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -1216,20 +1216,20 @@ Public Class Form1
         Try
             Input(1, xstr)
             If Not xstr.StartsWith("@") Then
-                filerr([Fid] & " missing @code in Cat")
+                filerr(Fid & " missing @code in Cat")
             End If
             Input(1, xstr)
             If xstr <> cats(catnum) Then
-                filerr([Fid] & " error in Cat name= " & xstr)
+                filerr(Fid & " error in Cat name= " & xstr)
                 Exit Sub
             End If
             Input(1, xstr)
             If Not xstr.StartsWith("==") Then
-                filerr([Fid] & " missing bottom ==")
+                filerr(Fid & " missing bottom ==")
                 Exit Sub
             End If
         Catch ex As Exception
-            filerr("error in <load cat head> of " & [Fid] & "- " & ex.Message)
+            filerr("error in <load cat head> of " & Fid & "- " & ex.Message)
             cc = False
         End Try
     End Sub
@@ -1244,7 +1244,7 @@ Public Class Form1
             Input(1, xstr)
             xstr = xstr.Trim(CType(quote, Char))
             If Not xstr.StartsWith("@") Then
-                filerr([Fid] & " missing @code in Sec")
+                filerr(Fid & " missing @code in Sec")
                 Exit Sub
             End If
             xstr = LineInput(1)
@@ -1253,12 +1253,12 @@ Public Class Form1
             Input(1, xstr)
             xstr = xstr.Trim(CType(quote, Char))
             If Not xstr.StartsWith("---") Then
-                filerr([Fid] & " missing bottom ---" & xstr)
+                filerr(Fid & " missing bottom ---" & xstr)
                 Exit Sub
             End If
             catlen(catnum) += 1 ' increases cat length by 1 for each section read
         Catch ex As Exception
-            filerr("error in <load sec head> of " & [Fid] & "- " & ex.Message)
+            filerr("error in <load sec head> of " & Fid & "- " & ex.Message)
             cc = False
         End Try
     End Sub
@@ -1610,8 +1610,8 @@ Public Class Form1
 
         ResltLab.Text = "MATCH"
         ResltLab.BackColor = col_mat
-        If [srchcon] Then
-            SrchMsg.Text &= [cont]
+        If srchcon Then
+            SrchMsg.Text &= cont
             SrchBtn.Enabled = True
         End If
         If [DEMO] Then  ' *demo stops auto advance at match
@@ -1626,7 +1626,7 @@ Public Class Form1
             If srchtyp = 0 Then ' if srch_all
                 CatBox.SelectedIndex = catnum
             End If
-            If [Smat] > Cmax(catnum) Then
+            If Smat > Cmax(catnum) Then
                 Palert("Error in <srch_chk>: Smat too large")
             Else
                 If srchtyp < 2 Then
@@ -1635,11 +1635,11 @@ Public Class Form1
                 If Not REL Then
                     dialert("WGmat=" & CType(WGmat, String))
                 End If
-                If [WGmat] > seclen(catnum, Smat) Then
+                If WGmat > seclen(catnum, Smat) Then
                     Palert("Error in <srch_chk Ln1342>: WGmat too large")
                     Exit Sub
                 End If
-                ListBox2.SelectedIndex = [WGmat]
+                ListBox2.SelectedIndex = WGmat
             End If
 
             'gather result from permanent xstr into temporary xar string array
@@ -1679,7 +1679,7 @@ Public Class Form1
                 Exit Sub
             End If
             'exchange match word in permanent xstr to match one in new xar, get w-locn of seclector box
-            If [catnum] = 0 And Smat = 4 Then
+            If catnum = 0 And Smat = 4 Then
                 xstr = hom2(0, WGmat)
             Else
                 xobj = Namobj(catnum)
@@ -1745,7 +1745,7 @@ Public Class Form1
 
         ' The start index comes from here, not from the caller's argument: WGmat + 1 when
         ' continuing, otherwise 0.
-        If [srchcon] Then
+        If srchcon Then
             gg = WGmat + 1
         Else
             gg = 0
