@@ -241,7 +241,7 @@ Public Class Form1
     ''' </summary>
     Dim Cdel As Byte() = New Byte() {1, 2, 1, 1, 1, 1, 1, 2, 1, 1, 1}
     Dim Cdels As String() = New String() {"", ",", "vs."}
-    Dim CSmax As Short ' catnum CTmax value reduced by demo
+    Dim CSmax As Short ' Cmax of the category being searched
     ''' <summary>
     ''' Highest section index per category, equal to the first upper bound of its array in Namobj;
     ''' e.g. hom(16, ...) gives 16.

@@ -1,6 +1,5 @@
 Option Explicit On
 
-Imports System.Runtime
 Module PrintModule1
     Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hdcDest As IntPtr, _
          ByVal nXDest As Int32, ByVal nYDest As Int32, ByVal nWidth As Int32, _
